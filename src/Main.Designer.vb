@@ -229,7 +229,6 @@ Partial Class Main
         Me.Controls.Add(Me.TB_PR)
         Me.Controls.Add(Me.TB_Rate)
         Me.Controls.Add(Me.TB_PairList)
-        Me.Enabled = False
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.Name = "Main"
