@@ -74,8 +74,12 @@ Public Module Ui
 
     ''' <summary>
     ''' Fresh settings, then what Main_Load does once the licence check has passed: the master list
-    ''' from the server, S_PairList built from it and a row a shown instrument in Rate.LV_Main.
+    ''' from the server, S_PairList built from it, the feed of the UI language and a row a shown
+    ''' instrument in Rate.LV_Main, which starts hidden.
     ''' </summary>
+    Public Const JaFeed As String = "http://zai.diamond.jp/list/feed/rssfxnews"
+    Public Const EnFeed As String = "http://www.dailyfx.com/feeds/forex_market_news"
+
     Public Sub PastTheCheck(Optional ByVal language As String = "en")
         Run(Sub()
                 Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo(If(language = "ja", "ja-JP", "en-US"))
@@ -83,6 +87,9 @@ Public Module Ui
                 Dim wc As New Net.WebClient With {.Encoding = Text.Encoding.UTF8}
                 MyProject.Forms.Main.TB_PairList.Text = wc.DownloadString("http://fxrates.example/PairList/pair.csv")
                 MyProject.Forms.Setting.PairListFormat(language)
+                MySettings.Default.S_RSSUrl = If(language = "ja", JaFeed, EnFeed)
+                MyProject.Forms.Rate.Visible = False
+                MyProject.Forms.Rate.CB_RSS.Items.Clear()
                 ShowRows()
             End Sub)
     End Sub
@@ -109,9 +116,10 @@ Public Module Ui
         End Try
     End Sub
 
+    ''' <summary>The stand-in's data folder, as stubs/run gives it.</summary>
     Public ReadOnly Property DataFolder As String
         Get
-            Return IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Ui).Assembly.Location), "..", "..", "..", "..", "stubs", "data")
+            Return Environment.GetEnvironmentVariable("STUB_DATA")
         End Get
     End Property
 End Module
