@@ -81,8 +81,10 @@ Public Module Ui
     Public Const EnFeed As String = "http://www.dailyfx.com/feeds/forex_market_news"
 
     Public Sub PastTheCheck(Optional ByVal language As String = "en")
+        ' The UI culture flows from the caller into the UI thread's calls.
+        Globalization.CultureInfo.DefaultThreadCurrentUICulture = New Globalization.CultureInfo(If(language = "ja", "ja-JP", "en-US"))
+        Thread.CurrentThread.CurrentUICulture = Globalization.CultureInfo.DefaultThreadCurrentUICulture
         Run(Sub()
-                Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo(If(language = "ja", "ja-JP", "en-US"))
                 MySettings.Default.Reset()
                 Dim wc As New Net.WebClient With {.Encoding = Text.Encoding.UTF8}
                 MyProject.Forms.Main.TB_PairList.Text = wc.DownloadString("http://fxrates.example/PairList/pair.csv")
