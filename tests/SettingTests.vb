@@ -112,7 +112,7 @@ Public Class SettingTests
 
     Private Shared Function RunValue() As Object
         Using key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
-            Return key.GetValue("CheckFX")
+            Return key.GetValue(System.Windows.Forms.Application.ProductName)
         End Using
     End Function
 

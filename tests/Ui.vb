@@ -32,6 +32,11 @@ Public Module Ui
         host.Invoke(action)
     End Sub
 
+    ''' <summary>Starts the action on the UI thread without waiting for it, as for a modal dialog.</summary>
+    Public Sub Post(ByVal action As Action)
+        host.BeginInvoke(action)
+    End Sub
+
     Public Function [Get](Of T)(ByVal f As Func(Of T)) As T
         Return CType(host.Invoke(f), T)
     End Function
@@ -61,7 +66,7 @@ Public Module Ui
     ''' returns its text.
     ''' </summary>
     Public Function Answer(ByVal action As Action) As String
-        host.BeginInvoke(action)
+        Post(action)
         Dim box As Form = Nothing
         WaitFor(Function()
                     box = System.Windows.Forms.Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
