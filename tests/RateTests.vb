@@ -61,7 +61,7 @@ Public Class RateTests
     Public Sub RatesFillRowsAndColourChanges()
         Run(Sub() main.BGW_Rate.RunWorkerAsync())
         WaitFor(Function() Row(0).SubItems(1).Text <> "-")
-        Assert.Equal({"米ドル/円", "151.23", "151.26", "151.80", "150.90", "+0.15%", "151.00"}.Skip(1), _
+        Assert.Equal({"151.23", "151.26", "151.80", "150.90", "+0.15%", "151.00"}, _
                      Row(0).SubItems.Cast(Of ListViewItem.ListViewSubItem)().Skip(1).Select(Function(s) s.Text))
         Assert.StartsWith("Rate date : ", [Get](Function() rate.TSSL_Status.Text))
         WithData("quotes.csv", "USD/JPY,151.50,151.53,151.80,150.90,151.00" & vbLf & "EUR/USD,1.0800,1.0802,1.0890,1.0790,1.0840", _
