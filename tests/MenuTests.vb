@@ -83,13 +83,7 @@ Public Class MenuTests
                 dialog.TB_Pass.Text = "secret"
             End Sub)
         Assert.Equal("アカウントが無効です。", Answer(Sub() dialog.BT_OK.PerformClick()))
-        Dim proxy As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
-        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:9")
-        Try
-            Assert.Equal("サーバーに繋がりません。", Answer(Sub() dialog.BT_OK.PerformClick()))
-        Finally
-            Net.WebRequest.DefaultWebProxy = proxy
-        End Try
+        WithoutServer(Sub() Assert.Equal("サーバーに繋がりません。", Answer(Sub() dialog.BT_OK.PerformClick())))
         Assert.True([Get](Function() dialog.Visible))
         Assert.Equal("", MySettings.Default.S_User & MySettings.Default.S_Pass)
         Run(Sub() dialog.BT_Cancel.PerformClick())

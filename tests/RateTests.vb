@@ -79,14 +79,10 @@ Public Class RateTests
     ' Job 3: without an answer from the server the status says so.
     <Fact>
     Public Sub UnreachableRateServerShowsNotConnected()
-        Dim proxy As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
-        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:9")
-        Try
-            Run(Sub() main.BGW_Rate.RunWorkerAsync())
-            WaitFor(Function() Not main.BGW_Rate.IsBusy)
-        Finally
-            Net.WebRequest.DefaultWebProxy = proxy
-        End Try
+        WithoutServer(Sub()
+                          Run(Sub() main.BGW_Rate.RunWorkerAsync())
+                          WaitFor(Function() Not main.BGW_Rate.IsBusy)
+                      End Sub)
         Assert.Equal("Not Connected", [Get](Function() rate.TSSL_Status.Text))
     End Sub
 

@@ -111,6 +111,17 @@ Public Module Ui
         Next
     End Sub
 
+    ''' <summary>Runs the action with the server out of reach: the proxy points at a closed port.</summary>
+    Public Sub WithoutServer(ByVal action As Action)
+        Dim proxy As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:9")
+        Try
+            action()
+        Finally
+            Net.WebRequest.DefaultWebProxy = proxy
+        End Try
+    End Sub
+
     ''' <summary>Replaces a data file of the server stand-in for the action, then puts it back.</summary>
     Public Sub WithData(ByVal name As String, ByVal content As String, ByVal action As Action)
         Dim file As String = IO.Path.Combine(DataFolder, name)

@@ -44,10 +44,7 @@ Module Server
             Dim answer As Byte()
             Try
                 answer = Route(New Uri(first(1)), Encoding.UTF8.GetString(body), type)
-            Catch ex As FileNotFoundException
-                status = "404 Not Found"
-                answer = Encoding.UTF8.GetBytes("not found")
-            Catch ex As DirectoryNotFoundException
+            Catch ex As IOException When TypeOf ex Is FileNotFoundException OrElse TypeOf ex Is DirectoryNotFoundException
                 status = "404 Not Found"
                 answer = Encoding.UTF8.GetBytes("not found")
             End Try
