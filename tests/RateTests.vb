@@ -69,10 +69,7 @@ Public Class RateTests
                      Run(Sub() main.BGW_Rate.RunWorkerAsync())
                      WaitFor(Function() Row(0).SubItems(1).Text = "151.50")
                  End Sub)
-        Assert.Equal(MySettings.Default.S_UpTextColor, Row(0).ForeColor)
-        Assert.Equal(MySettings.Default.S_UpBackColor, Row(0).BackColor)
-        Assert.Equal(MySettings.Default.S_DownTextColor, Row(1).ForeColor)
-        Assert.Equal(MySettings.Default.S_DownBackColor, Row(1).BackColor)
+        Assert.Equal({Color.Blue, Color.White, Color.Red, Color.White}, {Row(0).ForeColor, Row(0).BackColor, Row(1).ForeColor, Row(1).BackColor})
         Assert.Equal(Color.Gray, Row(2).ForeColor)
     End Sub
 

@@ -32,6 +32,29 @@ Public Class SettingTests
         Assert.EndsWith("03US30/USD,Dow 30", MySettings.Default.S_PairList)
     End Sub
 
+    ' Main_Load's first step on fresh settings, the upgrade and its save, then a restart: the
+    ' settings still at their defaults read back as those defaults.
+    <Fact>
+    Public Sub UpgradeOnFreshSettingsKeepsTheDefaultsAfterARestart()
+        IO.File.Delete(UserConfigFile())
+        With New MySettings()
+            .Upgrade()
+            .S_UpGrade = False
+            .Save()
+        End With
+        With New MySettings()
+            Assert.Equal(.Properties("S_RSSUrl").DefaultValue, .S_RSSUrl)
+            Assert.Equal(Color.Blue, .S_UpTextColor)
+            Assert.False(.S_UpGrade)
+        End With
+    End Sub
+
+    ''' <summary>The user.config that Mono's settings provider reads and writes.</summary>
+    Private Shared Function UserConfigFile() As String
+        Return CStr(GetType(Configuration.ApplicationSettingsBase).Assembly.GetType("System.Configuration.CustomizableFileSettingsProvider") _
+            .GetProperty("UserLocalFullPath", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing))
+    End Function
+
     ' Job 7: shown and hidden instruments by group, a new master-list instrument among the hidden
     ' ones; add, up, down and remove; OK saves the list and rebuilds the rate rows.
     <Fact>
