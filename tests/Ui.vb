@@ -90,6 +90,8 @@ Public Module Ui
         Globalization.CultureInfo.DefaultThreadCurrentUICulture = New Globalization.CultureInfo(If(language = "ja", "ja-JP", "en-US"))
         Thread.CurrentThread.CurrentUICulture = Globalization.CultureInfo.DefaultThreadCurrentUICulture
         Run(Sub()
+                ' Mono's settings provider resets only the values it has read, so they are read first.
+                Dim read As String = MySettings.Default.S_PairList
                 MySettings.Default.Reset()
                 Dim wc As New Net.WebClient With {.Encoding = Text.Encoding.UTF8}
                 MyProject.Forms.Main.TB_PairList.Text = wc.DownloadString("http://fxrates.example/PairList/pair.csv")
