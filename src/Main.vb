@@ -249,7 +249,7 @@ Public Class Main
                 Dim imageP As System.Drawing.Image
                 Try
                     'アイコンを作成
-                    imageP = System.Drawing.Image.FromStream(streamP)
+                    imageP = New System.Drawing.Bitmap(System.Drawing.Image.FromStream(streamP))
                 Finally
                     If Not streamP Is Nothing Then
                         streamP.Dispose()
@@ -258,7 +258,6 @@ Public Class Main
                 Rate.PB_Favicon.Image = imageP
             Catch ex As Exception
                 Rate.PB_Favicon.Image = My.Resources.noicon
-                Exit Sub
             Finally
                 If Not resP Is Nothing Then
                     resP.Close()
@@ -380,7 +379,7 @@ Public Class Main
     End Sub
 
     Private Sub T_PR_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T_PR.Tick
-        If BGW_RSS.IsBusy = True Then
+        If BGW_PR.IsBusy = True Then
             Exit Sub
         Else
             T_PR.Interval = 600000
@@ -630,7 +629,6 @@ Public Class Main
                 Case Else
                     MsgBox("Connect failure...", MsgBoxStyle.Critical, "CheckFX!")
             End Select
-            Close()
             Exit Sub
         Finally
             If Not (res Is Nothing) Then

@@ -141,7 +141,9 @@ Public Class Rate
         Dim rateData As String = Main.TB_Rate.Text
         If rateData = "" Then
             For i = 0 To LV_Main.Items.Count - 1
-                LV_Main.Items(i).SubItems.AddRange({"-", "-", "-", "-", "-", "-"})
+                For m = 1 To 6
+                    LV_Main.Items(i).SubItems(m).Text = "-"
+                Next
                 LV_Main.Items(i).ForeColor = Color.Gray
                 LV_Main.Items(i).BackColor = SystemColors.Window
             Next
@@ -522,8 +524,8 @@ GOTO1:
         HTML = Replace(HTML, "&#039;", "'")
         If Not HTML = "" Then
             ' Runs after entity decoding, so a "<" from "&lt;" is removed along with text up to
-            ' the next ">".
-            Do While HTML.Contains("<")
+            ' the next ">"; one with no later ">" is kept.
+            Do While HTML.Contains("<") AndAlso HTML.IndexOf(">", HTML.IndexOf("<")) >= 0
                 HTML = RssRemove(HTML, "")
             Loop
             Do While HTML.Contains(vbCrLf + vbCrLf + vbCrLf)
@@ -576,9 +578,12 @@ GOTO1:
 
     Public Function UpdateGMT(ByVal time As String) As String
         If time.Contains("PM") Then
-            ' Adds 12 to a PM hour: "03:15:00 PM" gives "15:15:00". Input must start with a
-            ' two-digit hour.
-            Return CInt(Strings.Left(time, 2)) + 12 & Mid(time, 3, 6)
+            ' Adds 12 to a PM hour below 12: "03:15:00 PM" gives "15:15:00", "12:30:00 PM" gives
+            ' "12:30:00". Input must start with a two-digit hour.
+            Return CInt(Strings.Left(time, 2)) Mod 12 + 12 & Mid(time, 3, 6)
+        ElseIf time.Contains("AM") And Strings.Left(time, 2) = "12" Then
+            ' The midnight hour: "12:05:00 AM" gives "00:05:00".
+            Return "00" & Mid(time, 3, 6)
         Else
             Return Strings.Left(time, 8)
         End If

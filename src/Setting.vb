@@ -11,7 +11,7 @@ Public Class Setting
         ' "11ABC,Foo" has its comma at position 6, so Mid(.., 3, 6 - 3) gives the code "ABC" and
         ' the text after the comma gives the name "Foo".
         Dim Sa() As String = Split(My.Settings.S_PairList, vbCrLf)
-        ' The counters here are Byte, so each list must stay at or below 256 entries.
+        ' This counter is Byte, so the saved list and the master list must stay at or below 256 entries.
         Dim i As Byte
         Dim LBIB As String
         For i = 0 To Sa.Count - 1
@@ -35,8 +35,8 @@ Public Class Setting
         ' hidden list. This is how new master entries appear.
         Dim Sb() As String = Split(Main.TB_PairList.Text, vbCrLf)
         Dim Sc() As String
-        Dim h As Byte
-        Dim j As Byte
+        Dim h As Integer
+        Dim j As Integer
         Dim k As Boolean
         For i = 0 To Sb.Count - 1
 
@@ -488,7 +488,7 @@ Public Class Setting
             Main.BGW_Rate.RunWorkerAsync()
         End If
 
-        If My.Settings.S_RSSUrl = "" Then
+        If CB_RSSUrl.Text = "" Then
             Rate.CB_RSS.Items.Clear()
             Rate.CB_RSS.Enabled = False
             Main.T_RSS.Stop()
@@ -520,7 +520,7 @@ Public Class Setting
 
                 Dim picture As Image
                 Using resStream
-                    picture = Image.FromStream(resStream)
+                    picture = New Bitmap(Image.FromStream(resStream))
                 End Using
 
                 Rate.PB_Favicon.Image = picture

@@ -54,12 +54,20 @@ Public Class MenuTests
         Run(Sub() rate.Visible = False)
     End Sub
 
-    ' Job 10: the same version is up to date; a newer one shows its notes in the UI language.
+    ' Job 10: the same version is up to date; a newer one shows its notes in the UI language;
+    ' without the server it says so and the program goes on.
     <Fact>
     Public Sub UpdateCheckSaysUpToDateOrShowsTheNotesOfANewerVersion()
         Dim running As System.Version = MyProject.Application.Info.Version
         WithData("version.txt", running.Major & "." & running.Minor & vbCrLf & "-----" & vbCrLf & "CheckFX! 1.0" & vbCrLf & "-----" & vbCrLf & "ja" & vbCrLf & "-----" & vbCrLf & "zh" & vbCrLf & "-----" & vbCrLf & "en", _
                  Sub() Assert.Equal("You're up to date!", Answer(Sub() main.TSM_CheckUpdates.PerformClick())))
+        Dim finished As Boolean = False
+        WithoutServer(Sub() Assert.Equal("Connect failure...", Answer(Sub()
+                                                                          main.TSM_CheckUpdates.PerformClick()
+                                                                          finished = True
+                                                                      End Sub)))
+        WaitFor(Function() finished)
+        Assert.False([Get](Function() main.IsDisposed))
         PastTheCheck("ja")
         Run(Sub() main.TSM_CheckUpdates.PerformClick())
         Dim notes As CheckFX.Version = [Get](Function() MyProject.Forms.Version)

@@ -55,6 +55,16 @@ Public Class NewsTests
         Assert.Equal(2, [Get](Function() rate.CB_RSS.SelectedIndex))
     End Sub
 
+    ' Job 4: a PR timer tick while the PR feed is still being fetched leaves that fetch alone.
+    <Fact>
+    Public Sub PrTickWhileThePrFeedIsFetchedWaitsForIt()
+        Assert.Null(Record.Exception(Sub() Run(Sub()
+                                                    main.BGW_PR.RunWorkerAsync()
+                                                    Raise(main.T_PR, "OnTick", EventArgs.Empty)
+                                                End Sub)))
+        WaitFor(Function() Not main.BGW_PR.IsBusy)
+    End Sub
+
     ' Job 4: an English UI takes the English PR item and leaves the Japanese one out.
     <Fact>
     Public Sub EnglishUiTakesThePrItemOfItsLanguage()
@@ -110,5 +120,6 @@ Public Class NewsTests
         Assert.Equal("", feed)
         Assert.Equal("a &" & vbCrLf & "b ""c""" & vbCrLf & vbCrLf & "d…", _
                      rate.HTMLConvert("<![CDATA[<p>a &amp;<img src=""x"">" & vbLf & "<br>b &quot;c&quot;</p><div>d&hellip;</div>]]>"))
+        Assert.Equal("1 < 2", rate.HTMLConvert("1 &lt; 2"))
     End Sub
 End Class

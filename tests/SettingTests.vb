@@ -55,11 +55,11 @@ Public Class SettingTests
             .GetProperty("UserLocalFullPath", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing))
     End Function
 
-    ' Job 7: shown and hidden instruments by group, a new master-list instrument among the hidden
-    ' ones; add, up, down and remove; OK saves the list and rebuilds the rate rows.
+    ' Job 7: shown and hidden instruments by group, new master-list instruments in a group with no
+    ' hidden ones; add, up, down and remove; OK saves the list and rebuilds the rate rows.
     <Fact>
     Public Sub InstrumentsMoveBetweenListsAndOkSavesThem()
-        MySettings.Default.S_PairList = MySettings.Default.S_PairList.Replace(vbCrLf & "01AUD/JPY,AUD/JPY", "")
+        MySettings.Default.S_PairList = MySettings.Default.S_PairList.Replace(vbCrLf & "01GBP/JPY,GBP/JPY", "").Replace(vbCrLf & "01AUD/JPY,AUD/JPY", "")
         Open()
         Assert.Equal({"USD/JPY", "EUR/USD", "EUR/JPY", "XAU/USD"}, [Get](Function() setting.LV_Yes.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text).ToArray()))
         Assert.Equal({"AUD/JPY", "GBP/JPY"}, Codes(setting.LB_NoCurrencies))
@@ -101,7 +101,7 @@ Public Class SettingTests
     End Sub
 
     ' Job 8: the options show the settings, and OK saves them, the new feed first in the history
-    ' and the Run key; the next opening shows them.
+    ' and the Run key; the next opening shows them; an emptied feed box turns the feeds off.
     <Fact>
     Public Sub OptionsShowAndOkSavesThem()
         Open()
@@ -128,9 +128,11 @@ Public Class SettingTests
         Assert.True([Get](Function() setting.RB_ShowYes.Checked AndAlso setting.RB_RunYes.Checked AndAlso setting.RB_BalloonNo.Checked))
         Run(Sub()
                 setting.RB_RunNo.Checked = True
+                setting.CB_RSSUrl.Text = ""
                 setting.BT_OK.PerformClick()
             End Sub)
         Assert.Null(RunValue())
+        Assert.False([Get](Function() MyProject.Forms.Main.T_RSS.Enabled OrElse MyProject.Forms.Rate.CB_RSS.Enabled))
     End Sub
 
     Private Shared Function RunValue() As Object
