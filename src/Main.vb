@@ -1,12 +1,12 @@
 Public Class Main
-    Public showway As Long
+    Public autoHideTick As Long
 
     Public Declare Function GetTickCount Lib "Kernel32" () As Long
 
 
     Private Sub TaskMenu_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TaskMenu.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then Return
-        If showway <> 0 Then If GetTickCount() - showway < 200 Then Return
+        If autoHideTick <> 0 Then If GetTickCount() - autoHideTick < 200 Then Return
         If Rate.Visible = False Then
             Rate.TopMost = True
             If My.Settings.S_ShowWay = 2 Then Rate.TopMost = False
@@ -21,17 +21,17 @@ Public Class Main
     End Sub
 
     Public Sub WindowClose()
-        Dim tw_, disp_ As String
+        Dim widths, displayIndexes As String
 
-        tw_ = ""
-        disp_ = ""
+        widths = ""
+        displayIndexes = ""
 
         For i As Byte = 0 To Rate.LV_Main.Columns.Count - 1
-            tw_ += "," & Rate.LV_Main.Columns(i).Width
-            disp_ += "," & Rate.LV_Main.Columns(i).DisplayIndex
+            widths += "," & Rate.LV_Main.Columns(i).Width
+            displayIndexes += "," & Rate.LV_Main.Columns(i).DisplayIndex
         Next
-        My.Settings.S_RateWidth = Mid(tw_, 2)
-        My.Settings.S_RateDisplayIndex = Mid(disp_, 2)
+        My.Settings.S_RateWidth = Mid(widths, 2)
+        My.Settings.S_RateDisplayIndex = Mid(displayIndexes, 2)
         My.Settings.Save()
         Rate.Visible = False
         T_Rate.Stop()
@@ -45,20 +45,20 @@ Public Class Main
         Rate.TSSL_Chart.Visible = False
     End Sub
 
-    Private Sub TDM_Setting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMI_Setting.Click
+    Private Sub TSMI_Setting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMI_Setting.Click
         Setting.Show()
         Setting.TopMost = True
         Setting.TopMost = False
     End Sub
 
-    Private Sub TSM_Close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMI_Close.Click
+    Private Sub TSMI_Close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMI_Close.Click
         Close()
     End Sub
 
     Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim RSSUrl() As String
-        Dim SetPath() As String
-        Dim col, col2 As String()
+        Dim widths() As String
+        Dim pairs, displayIndexes As String()
 
         If My.Settings.S_UpGrade = True Then
             My.Settings.Upgrade()
@@ -202,29 +202,29 @@ Public Class Main
             Next
             My.Settings.Save()
             Rate.Location = My.Settings.S_Location
-            Dim tskSkey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey( _
+            Dim runKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey( _
                 "Software\Microsoft\Windows\CurrentVersion\Run", True)
-            tskSkey.SetValue(System.Windows.Forms.Application.ProductName, Application.ExecutablePath)
-            tskSkey.Close()
+            runKey.SetValue(System.Windows.Forms.Application.ProductName, Application.ExecutablePath)
+            runKey.Close()
         End If
         TaskMenu.Icon = My.Resources.CUBE_AntiqueWhite
-        col = Split(My.Settings.S_PairList, vbCrLf)
-        If col(0) <> "" Then
-            For i = 0 To col.Count - 1
-                If Mid(col(i), 1, 1) = 0 Then Exit For
-                Rate.LV_Main.Items.Add(Mid(col(i), InStr(col(i), ",") + 1))
+        pairs = Split(My.Settings.S_PairList, vbCrLf)
+        If pairs(0) <> "" Then
+            For i = 0 To pairs.Count - 1
+                If Mid(pairs(i), 1, 1) = 0 Then Exit For
+                Rate.LV_Main.Items.Add(Mid(pairs(i), InStr(pairs(i), ",") + 1))
                 Rate.LV_Main.Items(i).SubItems.AddRange( _
                     {"-", "-", "-", "-", "-", "-"})
                 Rate.LV_Main.Items(i).ForeColor = Color.Gray
                 Rate.LV_Main.Items(i).BackColor = SystemColors.Window
             Next
         End If
-        SetPath = Split(My.Settings.S_RateWidth, ",")
-        col2 = Split(My.Settings.S_RateDisplayIndex, ",")
+        widths = Split(My.Settings.S_RateWidth, ",")
+        displayIndexes = Split(My.Settings.S_RateDisplayIndex, ",")
         Try
-            For tki As Byte = 0 To Rate.LV_Main.Columns.Count - 1
-                Rate.LV_Main.Columns(tki).Width = SetPath(tki)
-                Rate.LV_Main.Columns(tki).DisplayIndex = col2(tki)
+            For ci As Byte = 0 To Rate.LV_Main.Columns.Count - 1
+                Rate.LV_Main.Columns(ci).Width = widths(ci)
+                Rate.LV_Main.Columns(ci).DisplayIndex = displayIndexes(ci)
             Next
         Catch
         End Try
@@ -289,19 +289,17 @@ Public Class Main
     End Sub
 
     Private Sub BGW_Rate_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BGW_Rate.DoWork
-        Dim Okztext As String
+        Dim rateUrl As String
         Dim utcn As Date = Date.UtcNow
         Dim cn As Integer = Weekday(utcn) * 10000 + _
             CInt(Replace(FormatDateTime(utcn, DateFormat.ShortTime), ":", ""))
-        Dim sender_ As System.ComponentModel.BackgroundWorker = _
-                    CType(sender, System.ComponentModel.BackgroundWorker)
         If cn < 12000 Or cn > 62200 Then
-            Okztext = "http://fxrates.example/php/rate.txt"
+            rateUrl = "http://fxrates.example/php/rate.txt"
         Else
-            Okztext = "http://fxrates.example/php/RateGet.php"
+            rateUrl = "http://fxrates.example/php/RateGet.php"
         End If
         Dim req As System.Net.HttpWebRequest = _
-            CType(System.Net.WebRequest.Create(Okztext), _
+            CType(System.Net.WebRequest.Create(rateUrl), _
                 System.Net.HttpWebRequest)
         Dim res As System.Net.HttpWebResponse = Nothing
         req.Timeout = My.Settings.S_RateReload * 1000
@@ -312,11 +310,11 @@ Public Class Main
                 System.Text.Encoding.GetEncoding("UTF-8")
             Dim resSt As System.IO.Stream = res.GetResponseStream()
             Dim sr As New System.IO.StreamReader(resSt, enc)
-            Dim meSsAgE As String = sr.ReadToEnd()
+            Dim rateText As String = sr.ReadToEnd()
             sr.Close()
-            meSsAgE = Mid(meSsAgE, InStr(meSsAgE, """") + 1)
-            meSsAgE = Strings.Left(meSsAgE, InStr(meSsAgE, ";var dailyRes ") - 2)
-            e.Result = meSsAgE
+            rateText = Mid(rateText, InStr(rateText, """") + 1)
+            rateText = Strings.Left(rateText, InStr(rateText, ";var dailyRes ") - 2)
+            e.Result = rateText
         Catch ex As Exception
             e.Result = ""
             Exit Sub
@@ -349,8 +347,6 @@ Public Class Main
     Private Sub BGW_RSS_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BGW_RSS.DoWork
         'WebClientオブジェクトの作成
         Dim wc As System.Net.WebClient = New System.Net.WebClient
-        Dim sender_ As System.ComponentModel.BackgroundWorker = _
-            CType(sender, System.ComponentModel.BackgroundWorker)
 
         Try
             'WebClientでファイルをダウンロード｡
@@ -389,8 +385,6 @@ Public Class Main
 
     Private Sub BGW_PR_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BGW_PR.DoWork
 
-        Dim sender_ As System.ComponentModel.BackgroundWorker = _
-            CType(sender, System.ComponentModel.BackgroundWorker)
         'HttpWebRequestの作成
         Dim req As System.Net.HttpWebRequest = _
             CType(System.Net.WebRequest.Create("http://fxrates.example/feed/"), _
@@ -512,8 +506,8 @@ Public Class Main
             x += Rate.LV_Main.Columns(ci).Width
         Next
         y = Windows.Forms.SystemInformation.MinWindowTrackSize.Height + Rate.LV_Main.Location.Y + Rate.SS_Status.Height
-        Dim i As Rectangle = Rate.LV_Main.GetItemRect(Rate.LV_Main.Items.Count - 1)
-        y += i.Top + i.Height
+        Dim lastItem As Rectangle = Rate.LV_Main.GetItemRect(Rate.LV_Main.Items.Count - 1)
+        y += lastItem.Top + lastItem.Height
         If y > Windows.Forms.Screen.GetWorkingArea(Rate).Height Then
             y = Windows.Forms.Screen.GetWorkingArea(Rate).Height
         End If

@@ -591,9 +591,9 @@ GOTO1:
 
     Private Sub Rate_Deactivate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         ' With S_ShowWay 1 the widget closes on losing focus; the tick count is stored in
-        ' Main.showway first.
+        ' Main.autoHideTick first.
         If My.Settings.S_ShowWay = 1 Then
-            Main.showway = Main.GetTickCount
+            Main.autoHideTick = Main.GetTickCount
             Main.WindowClose()
         End If
     End Sub

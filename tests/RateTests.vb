@@ -21,7 +21,7 @@ Public Class RateTests
     ' Job 2: a tray click shows the rate window, the next hides it and keeps the column layout.
     <Fact>
     Public Sub TrayClickShowsRateAndTheNextHidesItKeepingColumns()
-        Run(Sub() main.showway = 0)
+        Run(Sub() main.autoHideTick = 0)
         TrayClick()
         Assert.True([Get](Function() rate.Visible AndAlso rate.TopMost AndAlso main.T_Rate.Enabled))
         Assert.Equal(Resources.CUBE_Goldenrod.ToBitmap().GetPixel(8, 8), [Get](Function() main.TaskMenu.Icon.ToBitmap().GetPixel(8, 8)))
@@ -50,7 +50,7 @@ Public Class RateTests
         Run(Sub() rate.Visible = True)
         Raise(rate, "OnDeactivate", EventArgs.Empty)
         Assert.False([Get](Function() rate.Visible))
-        Assert.True([Get](Function() main.showway) > 0)
+        Assert.True([Get](Function() main.autoHideTick) > 0)
         TrayClick()
         Assert.False([Get](Function() rate.Visible))
     End Sub
