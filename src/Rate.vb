@@ -1,4 +1,3 @@
-Imports System.Threading
 Public Class Rate
 
     ''ウィンドウ変更
@@ -134,7 +133,7 @@ Public Class Rate
 
     Public Sub LV_Show()
         Dim i As Integer, m As Integer, j As Integer, k As Integer, p As Integer
-        Dim bitmaps() As String
+        Dim records() As String
         Dim pair() As String
         Dim rates() As String
 
@@ -166,10 +165,10 @@ Public Class Rate
 
         ' Records are split on "#", fields on ","; fields 0 and 1 form the pair, 2 to 5 fill the
         ' Bid, Ask, High and Low columns, and 7 is the change.
-        bitmaps = Split(rateData, "#")
+        records = Split(rateData, "#")
         For k = 0 To LV_Main.Items.Count - 1
-            For p = 0 To bitmaps.Length - 1
-                rates = Split(bitmaps(p), ",")
+            For p = 0 To records.Length - 1
+                rates = Split(records(p), ",")
                 If pair(k) = rates(0) & "/" & rates(1) Then
                     ' A "-" or blank bid means there is no earlier quote, so the row stays neutral
                     ' instead of being coloured.
@@ -216,7 +215,7 @@ Public Class Rate
                 Else
                     ' No record matched this pair after the last one was checked, so the row is
                     ' greyed out.
-                    If p = bitmaps.Length - 1 Then
+                    If p = records.Length - 1 Then
                         LV_Main.Items(k).ForeColor = Color.Gray
                         LV_Main.Items(k).BackColor = SystemColors.Window
                     End If
@@ -246,21 +245,21 @@ Public Class Rate
 
         Try
             ''メインRSS
-            title = HTMLConvert(RssGet2(RSS, "title"))
-            link = RssGet2(RSS, "link")
+            title = HTMLConvert(RssGet(RSS, "title"))
+            link = RssGet(RSS, "link")
             ' "<items" also matches a search for "<item", so the items block is consumed first to
             ' keep it from being read as the first item.
             If InStr(RSS, "items") Then
-                RssGet1(RSS, "items")
+                RssNext(RSS, "items")
             End If
 
             ' Each entry joins feed title, feed link, item title, item link and description with
             ' "%<br>%", read back as fields 0 to 4. Up to 30 main and 10 PR entries fit the
             ' 61-slot arrays.
             For i = 1 To 30
-                item = RssGet1(RSS, "item")
+                item = RssNext(RSS, "item")
 
-                ' RssGet1 empties RSS when no further item exists. An empty feed on the first pass
+                ' RssNext empties RSS when no further item exists. An empty feed on the first pass
                 ' leaves the list untouched.
                 If (i > 1 And RSS = "") = True Then
                     Exit For
@@ -268,18 +267,18 @@ Public Class Rate
                     Exit Sub
                 End If
                 ''タイトル、リンク取得
-                items(k) = title & "%<br>%" & link & "%<br>%" & HTMLConvert(RssGet2(item, "title")) & _
-                        "%<br>%" & RssGet2(item, "link") & "%<br>%" & HTMLConvert(RssGet2(item, "description"))
+                items(k) = title & "%<br>%" & link & "%<br>%" & HTMLConvert(RssGet(item, "title")) & _
+                        "%<br>%" & RssGet(item, "link") & "%<br>%" & HTMLConvert(RssGet(item, "description"))
                 ''投稿日時
                 If item.Contains("pubDate") Then
                     ' Date tags of RSS 2.0, Dublin Core and Atom are tried in turn. The
                     ' string-to-Date conversion uses the current culture; unparsable text throws
                     ' into the Catch. An item with none of these keeps the default Date.
-                    pubdate(k) = RssGet2(item, "pubDate")
+                    pubdate(k) = RssGet(item, "pubDate")
                 ElseIf item.Contains("dc:date") Then
-                    pubdate(k) = RssGet2(item, "dc:date")
+                    pubdate(k) = RssGet(item, "dc:date")
                 ElseIf item.Contains("updated") Then
-                    pubdate(k) = RssGet2(item, "updated")
+                    pubdate(k) = RssGet(item, "updated")
                 End If
                 k += 1
             Next
@@ -290,46 +289,46 @@ Public Class Rate
                 last = DateSerial(Year(Today) - 1, Month(Today), 1)
             End If
             ''PR
-            title = HTMLConvert(RssGet2(PR, "title"))
-            link = RssGet2(PR, "link")
+            title = HTMLConvert(RssGet(PR, "title"))
+            link = RssGet(PR, "link")
             Dim subtitle As String = ""
             Dim sublink As String = ""
             Dim subbody As String = ""
 
             If InStr(PR, "items") Then
-                RssGet1(PR, "items")
+                RssNext(PR, "items")
             End If
 
             For i = 1 To 10
-                item = RssGet1(PR, "item")
+                item = RssNext(PR, "item")
 
                 If PR = "" Then Exit For
                 ''タイトル、リンク取得
-                subtitle = HTMLConvert(RssGet2(item, "title"))
-                sublink = RssGet2(item, "link")
-                subbody = HTMLConvert(RssGet2(item, "description"))
+                subtitle = HTMLConvert(RssGet(item, "title"))
+                sublink = RssGet(item, "link")
+                subbody = HTMLConvert(RssGet(item, "description"))
                 ''投稿日時
                 If item.Contains("pubDate") Then
-                    pubdate(k) = RssGet2(item, "pubDate")
+                    pubdate(k) = RssGet(item, "pubDate")
                 ElseIf item.Contains("dc:date") Then
-                    pubdate(k) = RssGet2(item, "dc:date")
+                    pubdate(k) = RssGet(item, "dc:date")
                 ElseIf item.Contains("updated") Then
-                    pubdate(k) = RssGet2(item, "updated")
+                    pubdate(k) = RssGet(item, "updated")
                 End If
                 ''言語取得
-                Dim category1 As String = HTMLConvert(RssGet1(item, "category"))
-                Dim category2 As String = HTMLConvert(RssGet1(item, "category"))
+                Dim category1 As String = HTMLConvert(RssNext(item, "category"))
+                Dim category2 As String = HTMLConvert(RssNext(item, "category"))
 
                 ' The second category is a language code: "en" items are skipped under a Japanese
                 ' UI, "ja" items under any other. Other values pass. Skipping jumps past the k
                 ' increment, so the slot is reused.
                 If category2 = "en" Then
                     If Mid(Threading.Thread.CurrentThread.CurrentUICulture.Name, 1, 2) = "ja" Then
-                        GoTo GOTO1
+                        GoTo NextItem
                     End If
                 ElseIf category2 = "ja" Then
                     If Not Mid(Threading.Thread.CurrentThread.CurrentUICulture.Name, 1, 2) = "ja" Then
-                        GoTo GOTO1
+                        GoTo NextItem
                     End If
                 End If
 
@@ -348,7 +347,7 @@ Public Class Rate
                     End If
                 End If
 
-GOTO1:
+NextItem:
             Next
             ' Cuts both arrays to k entries so the sort sees no empty slots. Array.Sort orders by
             ' date ascending and moves items in step, leaving the newest at k - 1.
@@ -358,11 +357,11 @@ GOTO1:
 
             ''表示
             If CB_RSS.Items.Count >= 1 Then
-                Dim DEFAULTtexts() As String
-                DEFAULTtexts = Split(items(k - 1), "%<br>%")
+                Dim newestTexts() As String
+                newestTexts = Split(items(k - 1), "%<br>%")
                 ' When the newest entry already heads the list, nothing has changed. Returning
                 ' keeps the user's selection and avoids a repeat balloon.
-                If CB_RSS.Items(0).ToString = Format(pubdate(k - 1), "HH:mm") + " - " + DEFAULTtexts(2) Then
+                If CB_RSS.Items(0).ToString = Format(pubdate(k - 1), "HH:mm") + " - " + newestTexts(2) Then
                     Exit Sub
                 End If
             End If
@@ -384,14 +383,14 @@ GOTO1:
             Next
 
             ''表示
-            Dim widget1 As ComboItem
+            Dim newest As ComboItem
             ' Setting SelectedIndex in code does not raise SelectionChangeCommitted, so title,
             ' body and date are copied here.
             CB_RSS.SelectedIndex = 0
-            widget1 = CB_RSS.SelectedItem
-            L_FeedTitle.Text = widget1.MainTitle
-            TB_RSS.Text = widget1.ItemBody
-            TSSL_FeedTime.Text = "Publication date : " & widget1.ItemTime
+            newest = CB_RSS.SelectedItem
+            L_FeedTitle.Text = newest.MainTitle
+            TB_RSS.Text = newest.ItemBody
+            TSSL_FeedTime.Text = "Publication date : " & newest.ItemTime
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
@@ -405,20 +404,20 @@ GOTO1:
         Dim pair() As String = Split(My.Settings.S_PairList, vbCrLf)
         ' The row index picks the S_PairList line, so rows and setting lines must stay in the same
         ' order. A row must be selected.
-        Dim i As String() = Split(pair(LV_Main.SelectedItems.Item(0).Index), ",")
+        Dim selectedPair As String() = Split(pair(LV_Main.SelectedItems.Item(0).Index), ",")
         Dim list() As String = Split(Main.TB_PairList.Text, vbCrLf)
         Dim item() As String
-        Dim Sup As String = ""
+        Dim chartUrl As String = ""
         For j = 0 To list.Count - 1
             item = Split(list(j), ",")
             ' The pair code without its first two characters is matched against field 2 of
             ' TB_PairList; field 3 is the chart address.
-            If item(2) = Mid(i(0), 3) Then
-                Sup = item(3)
+            If item(2) = Mid(selectedPair(0), 3) Then
+                chartUrl = item(3)
                 Exit For
             End If
         Next
-        PB_Chart.LoadAsync(Sup & "&width=" & PB_Chart.Width & "&height=" & PB_Chart.Height - 15)
+        PB_Chart.LoadAsync(chartUrl & "&width=" & PB_Chart.Width & "&height=" & PB_Chart.Height - 15)
     End Sub
 
     Private Sub PB_Chart_LoadCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles PB_Chart.LoadCompleted
@@ -430,24 +429,24 @@ GOTO1:
         End If
     End Sub
 
-    Public Function RssGet1(ByRef RSS As String, ByVal GT As String) As String
+    Public Function RssNext(ByRef RSS As String, ByVal tagName As String) As String
         Dim itm As String
         Try
             ' Checks only the bare name, so the name in plain text also counts. A missing tag or
             ' any exception empties RSS, which callers read as end of input.
-            If Not RSS.Contains(GT) Then
+            If Not RSS.Contains(tagName) Then
                 RSS = ""
                 itm = ""
                 Return itm
             End If
-            ' Starts at "<GT", skips past the next ">" so attributes drop out, then takes text up
-            ' to "</GT".
-            RSS = Strings.Right(RSS, Len(RSS) - InStr(RSS, "<" & GT) + 1)
+            ' Starts at "<tagName", skips past the next ">" so attributes drop out, then takes text
+            ' up to "</tagName".
+            RSS = Strings.Right(RSS, Len(RSS) - InStr(RSS, "<" & tagName) + 1)
             RSS = Strings.Right(RSS, Len(RSS) - RSS.IndexOf(">") - 1)
-            itm = Strings.Left(RSS, RSS.IndexOf("</" & GT))
+            itm = Strings.Left(RSS, RSS.IndexOf("</" & tagName))
             ' "</item>" is Len("item") + 3 characters, so this resumes just after the closing tag.
             ' RSS is ByRef, so repeated calls walk through the document.
-            RSS = Mid(RSS, InStr(RSS, "</" & GT & ">") + Len(GT) + 3)
+            RSS = Mid(RSS, InStr(RSS, "</" & tagName & ">") + Len(tagName) + 3)
         Catch
             RSS = ""
             itm = ""
@@ -456,28 +455,28 @@ GOTO1:
     End Function
 
     ''' <summary>
-    ''' Same extraction as RssGet1 without consuming input.
+    ''' Same extraction as RssNext without consuming input.
     ''' </summary>
-    Public Function RssGet2(ByVal RSS As String, ByVal GT As String) As String
+    Public Function RssGet(ByVal RSS As String, ByVal tagName As String) As String
         Dim itm As String
         Try
-            If Not RSS.Contains(GT) Then
+            If Not RSS.Contains(tagName) Then
                 itm = ""
                 Return itm
             End If
-            RSS = Strings.Right(RSS, Len(RSS) - InStr(RSS, "<" & GT) + 1)
+            RSS = Strings.Right(RSS, Len(RSS) - InStr(RSS, "<" & tagName) + 1)
             RSS = Strings.Right(RSS, Len(RSS) - RSS.IndexOf(">") - 1)
-            itm = Strings.Left(RSS, RSS.IndexOf("</" & GT))
+            itm = Strings.Left(RSS, RSS.IndexOf("</" & tagName))
         Catch
             itm = ""
         End Try
         Return itm
     End Function
 
-    Public Function RssRemove(ByVal RSS As String, ByVal GT As String) As String
-        ' Removes from "<GT" through the next ">". With GT empty it removes the first tag of any
-        ' kind. A "<" with no later ">" makes Remove throw.
-        Dim itm As String = RSS.Remove(RSS.IndexOf("<" & GT), RSS.IndexOf(">", RSS.IndexOf("<" & GT)) - RSS.IndexOf("<" & GT) + 1)
+    Public Function RssRemove(ByVal RSS As String, ByVal tagName As String) As String
+        ' Removes from "<tagName" through the next ">". With tagName empty it removes the first tag
+        ' of any kind. A "<" with no later ">" makes Remove throw.
+        Dim itm As String = RSS.Remove(RSS.IndexOf("<" & tagName), RSS.IndexOf(">", RSS.IndexOf("<" & tagName)) - RSS.IndexOf("<" & tagName) + 1)
         Return itm
     End Function
 

@@ -338,28 +338,28 @@ Public Class Setting
                 Dim Desc As String = ""
                 Dim Day As Date
 
-                S1 = Rate.RssGet2(result, "title")
+                S1 = Rate.RssGet(result, "title")
                 If InStr(result, "items") Then
-                    Rate.RssGet1(result, "items")
+                    Rate.RssNext(result, "items")
                 End If
                 ' The parsed values are never kept. This loop only checks that the feed reads
                 ' cleanly. Any exception while reading an item goes to the Catch and the URL is
                 ' refused. That includes a date that will not convert to Date, and the "error"
                 ' string assigned when an item has no date field.
                 For i = 1 To 100
-                    S2 = Rate.RssGet1(result, "item")
+                    S2 = Rate.RssNext(result, "item")
                     If i > 1 And result = "" Then
                         Exit For
                     End If
-                    Title = Rate.RssGet2(S2, "title")
-                    Link = Rate.RssGet2(S2, "link")
-                    Desc = Rate.RssGet2(S2, "description")
+                    Title = Rate.RssGet(S2, "title")
+                    Link = Rate.RssGet(S2, "link")
+                    Desc = Rate.RssGet(S2, "description")
                     If S2.Contains("pubDate") Then
-                        Day = Rate.RssGet2(S2, "pubDate")
+                        Day = Rate.RssGet(S2, "pubDate")
                     ElseIf S2.Contains("dc:date") Then
-                        Day = Rate.RssGet2(S2, "dc:date")
+                        Day = Rate.RssGet(S2, "dc:date")
                     ElseIf S2.Contains("updated") Then
-                        Day = Rate.RssGet2(S2, "updated")
+                        Day = Rate.RssGet(S2, "updated")
                     Else
                         Day = "error"
                     End If

@@ -115,8 +115,8 @@ Public Class NewsTests
     <Fact>
     Public Sub RssItemsAreWalkedAndMarkupBecomesText()
         Dim feed As String = "<rss><items>x</items><item><title>A</title></item><item><title>B</title></item></rss>"
-        rate.RssGet1(feed, "items")
-        Assert.Equal({"A", "B", ""}, {1, 2, 3}.Select(Function(i) rate.RssGet2(rate.RssGet1(feed, "item"), "title")))
+        rate.RssNext(feed, "items")
+        Assert.Equal({"A", "B", ""}, {1, 2, 3}.Select(Function(i) rate.RssGet(rate.RssNext(feed, "item"), "title")))
         Assert.Equal("", feed)
         Assert.Equal("a &" & vbCrLf & "b ""c""" & vbCrLf & vbCrLf & "d…", _
                      rate.HTMLConvert("<![CDATA[<p>a &amp;<img src=""x"">" & vbLf & "<br>b &quot;c&quot;</p><div>d&hellip;</div>]]>"))
