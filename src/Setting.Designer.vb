@@ -41,7 +41,7 @@ Partial Class Setting
         Me.B_DownText = New System.Windows.Forms.Button()
         Me.Label21 = New System.Windows.Forms.Label()
         Me.TB_UpBack = New System.Windows.Forms.TextBox()
-        Me.Button2 = New System.Windows.Forms.Button()
+        Me.B_UpBack = New System.Windows.Forms.Button()
         Me.TB_UpText = New System.Windows.Forms.TextBox()
         Me.B_UpTextColor = New System.Windows.Forms.Button()
         Me.Label20 = New System.Windows.Forms.Label()
@@ -222,7 +222,7 @@ Partial Class Setting
         Me.GroupBox2.Controls.Add(Me.B_DownText)
         Me.GroupBox2.Controls.Add(Me.Label21)
         Me.GroupBox2.Controls.Add(Me.TB_UpBack)
-        Me.GroupBox2.Controls.Add(Me.Button2)
+        Me.GroupBox2.Controls.Add(Me.B_UpBack)
         Me.GroupBox2.Controls.Add(Me.TB_UpText)
         Me.GroupBox2.Controls.Add(Me.B_UpTextColor)
         Me.GroupBox2.Controls.Add(Me.Label20)
@@ -294,14 +294,14 @@ Partial Class Setting
         Me.TB_UpBack.Size = New System.Drawing.Size(19, 19)
         Me.TB_UpBack.TabIndex = 48
         '
-        'Button2
+        'B_UpBack
         '
-        Me.Button2.Location = New System.Drawing.Point(250, 72)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(85, 21)
-        Me.Button2.TabIndex = 47
-        Me.Button2.Text = "背景色..."
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.B_UpBack.Location = New System.Drawing.Point(250, 72)
+        Me.B_UpBack.Name = "B_UpBack"
+        Me.B_UpBack.Size = New System.Drawing.Size(85, 21)
+        Me.B_UpBack.TabIndex = 47
+        Me.B_UpBack.Text = "背景色..."
+        Me.B_UpBack.UseVisualStyleBackColor = True
         '
         'TB_UpText
         '
@@ -949,7 +949,7 @@ Partial Class Setting
     Friend WithEvents B_DownText As System.Windows.Forms.Button
     Friend WithEvents Label21 As System.Windows.Forms.Label
     Friend WithEvents TB_UpBack As System.Windows.Forms.TextBox
-    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents B_UpBack As System.Windows.Forms.Button
     Friend WithEvents TB_UpText As System.Windows.Forms.TextBox
     Friend WithEvents B_UpTextColor As System.Windows.Forms.Button
     Friend WithEvents Label20 As System.Windows.Forms.Label

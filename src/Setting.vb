@@ -3,104 +3,104 @@ Imports System.Net
 
 Public Class Setting
 
-    Private Sub Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Setting_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
         ' Each S_PairList line is a shown flag ("1" shown, "0" hidden), one group digit (1
         ' currency, 2 commodity, 3 index), the code, a comma, then the display name. For example,
         ' "11ABC,Foo" has its comma at position 6, so Mid(.., 3, 6 - 3) gives the code "ABC" and
         ' the text after the comma gives the name "Foo".
-        Dim Sa() As String = Split(My.Settings.S_PairList, vbCrLf)
+        Dim savedLines() As String = Split(My.Settings.S_PairList, vbCrLf)
         ' This counter is Byte, so the saved list and the master list must stay at or below 256 entries.
         Dim i As Byte
-        Dim LBIB As String
-        For i = 0 To Sa.Count - 1
-            LBIB = Mid(Sa(i), 1, 1)
-            If LBIB = "0" Then
-                Select Case Mid(Sa(i), 2, 1)
+        Dim shownFlag As String
+        For i = 0 To savedLines.Count - 1
+            shownFlag = Mid(savedLines(i), 1, 1)
+            If shownFlag = "0" Then
+                Select Case Mid(savedLines(i), 2, 1)
                     Case 1
-                        LB_NoCurrencies.Items.Add(New ListItem(Mid(Sa(i), InStr(Sa(i), ",") + 1), Mid(Sa(i), 3, InStr(Sa(i), ",") - 3)))
+                        LB_NoCurrencies.Items.Add(New ListItem(Mid(savedLines(i), InStr(savedLines(i), ",") + 1), Mid(savedLines(i), 3, InStr(savedLines(i), ",") - 3)))
                     Case 2
-                        LB_NoCommodities.Items.Add(New ListItem(Mid(Sa(i), InStr(Sa(i), ",") + 1), Mid(Sa(i), 3, InStr(Sa(i), ",") - 3)))
+                        LB_NoCommodities.Items.Add(New ListItem(Mid(savedLines(i), InStr(savedLines(i), ",") + 1), Mid(savedLines(i), 3, InStr(savedLines(i), ",") - 3)))
                     Case 3
-                        LB_NoIndices.Items.Add(New ListItem(Mid(Sa(i), InStr(Sa(i), ",") + 1), Mid(Sa(i), 3, InStr(Sa(i), ",") - 3)))
+                        LB_NoIndices.Items.Add(New ListItem(Mid(savedLines(i), InStr(savedLines(i), ",") + 1), Mid(savedLines(i), 3, InStr(savedLines(i), ",") - 3)))
                 End Select
-            ElseIf LBIB = "1" Then
-                LV_Yes.Items.Add(New ListViewItem(New String() {Mid(Sa(i), InStr(Sa(i), ",") + 1), Mid(Sa(i), 3, InStr(Sa(i), ",") - 3), Mid(Sa(i), 2, 1)}))
+            ElseIf shownFlag = "1" Then
+                LV_Yes.Items.Add(New ListViewItem(New String() {Mid(savedLines(i), InStr(savedLines(i), ",") + 1), Mid(savedLines(i), 3, InStr(savedLines(i), ",") - 3), Mid(savedLines(i), 2, 1)}))
             End If
         Next
 
         ' Master list lines are comma fields: 1 is the group, 2 the code, 6 the Japanese name and
         ' 7 the other name. Any instrument not already in the saved list is added to its group's
         ' hidden list. This is how new master entries appear.
-        Dim Sb() As String = Split(Main.TB_PairList.Text, vbCrLf)
-        Dim Sc() As String
+        Dim masterLines() As String = Split(Main.TB_PairList.Text, vbCrLf)
+        Dim fields() As String
         Dim h As Integer
         Dim j As Integer
-        Dim k As Boolean
-        For i = 0 To Sb.Count - 1
+        Dim found As Boolean
+        For i = 0 To masterLines.Count - 1
 
-            Sc = Split(Sb(i), ",")
-            ' k must be reset for each line, because the same flag is reused by the shown-list
-            ' check and the hidden-list check.
-            k = False
+            fields = Split(masterLines(i), ",")
+            ' found must be reset for each line, because the same flag is reused by the
+            ' shown-list check and the hidden-list check.
+            found = False
             For h = 0 To LV_Yes.Items.Count - 1
-                If LV_Yes.Items.Item(h).SubItems(1).Text = Sc(2) Then
-                    k = True
+                If LV_Yes.Items.Item(h).SubItems(1).Text = fields(2) Then
+                    found = True
                     Exit For
                 End If
             Next
-            If k = True Then
+            If found = True Then
                 Continue For
             End If
 
-            Select Case Sc(1)
+            Select Case fields(1)
                 Case "1"
                     For j = 0 To LB_NoCurrencies.Items.Count - 1
-                        If CType(LB_NoCurrencies.Items(j), ListItem).ItemCode = Sc(2) Then
-                            k = True
+                        If CType(LB_NoCurrencies.Items(j), ListItem).ItemCode = fields(2) Then
+                            found = True
                             Exit For
                         End If
                     Next
-                    If k = True Then
+                    If found = True Then
                         Continue For
                     End If
                     ' Only a Japanese UI culture takes the name from field 6. Every other culture
                     ' takes field 7.
                     If Mid(System.Threading.Thread.CurrentThread.CurrentUICulture.Name, 1, 2) = "ja" Then
-                        LB_NoCurrencies.Items.Add(New ListItem(Sc(6), Sc(2)))
+                        LB_NoCurrencies.Items.Add(New ListItem(fields(6), fields(2)))
                     Else
-                        LB_NoCurrencies.Items.Add(New ListItem(Sc(7), Sc(2)))
+                        LB_NoCurrencies.Items.Add(New ListItem(fields(7), fields(2)))
                     End If
                 Case "2"
                     For j = 0 To LB_NoCommodities.Items.Count - 1
-                        If CType(LB_NoCommodities.Items(j), ListItem).ItemCode = Sc(2) Then
-                            k = True
+                        If CType(LB_NoCommodities.Items(j), ListItem).ItemCode = fields(2) Then
+                            found = True
                             Exit For
                         End If
                     Next
-                    If k = True Then
+                    If found = True Then
                         Continue For
                     End If
                     If Mid(System.Threading.Thread.CurrentThread.CurrentUICulture.Name, 1, 2) = "ja" Then
-                        LB_NoCommodities.Items.Add(New ListItem(Sc(6), Sc(2)))
+                        LB_NoCommodities.Items.Add(New ListItem(fields(6), fields(2)))
                     Else
-                        LB_NoCommodities.Items.Add(New ListItem(Sc(7), Sc(2)))
+                        LB_NoCommodities.Items.Add(New ListItem(fields(7), fields(2)))
                     End If
                 Case "3"
                     For j = 0 To LB_NoIndices.Items.Count - 1
-                        If CType(LB_NoIndices.Items(j), ListItem).ItemCode = Sc(2) Then
-                            k = True
+                        If CType(LB_NoIndices.Items(j), ListItem).ItemCode = fields(2) Then
+                            found = True
                             Exit For
                         End If
                     Next
-                    If k = True Then
+                    If found = True Then
                         Continue For
                     End If
                     If Mid(System.Threading.Thread.CurrentThread.CurrentUICulture.Name, 1, 2) = "ja" Then
-                        LB_NoIndices.Items.Add(New ListItem(Sc(6), Sc(2)))
+                        LB_NoIndices.Items.Add(New ListItem(fields(6), fields(2)))
                     Else
-                        LB_NoIndices.Items.Add(New ListItem(Sc(7), Sc(2)))
+                        LB_NoIndices.Items.Add(New ListItem(fields(7), fields(2)))
                     End If
             End Select
         Next
@@ -109,11 +109,11 @@ Public Class Setting
         NUD_Seconds.Value = My.Settings.S_RateReload
         Select Case My.Settings.S_ShowWay
             Case 0
-                RB_ShowYes.Checked() = True
+                RB_ShowYes.Checked = True
             Case 1
-                RB_ShowClose.Checked() = True
+                RB_ShowClose.Checked = True
             Case 2
-                RB_ShowNo.Checked() = True
+                RB_ShowNo.Checked = True
         End Select
         ' The setting holds a fraction and the control shows a percent, so 0.85 is shown as 85.
         NUD_Opacity.Value = My.Settings.S_Opacity * 100
@@ -151,17 +151,17 @@ Public Class Setting
         TB_DownBack.BackColor = My.Settings.S_DownBackColor
 
         ' S_RSSUrl is a comma-joined history with the current feed first. Empty entries are left
-        ' out of the drop-down. Sd(0) always exists, because Split of an empty string returns one
-        ' empty element.
-        Dim Sd() As String = Split(My.Settings.S_RSSUrl, ",")
+        ' out of the drop-down. urls(0) always exists, because Split of an empty string returns
+        ' one empty element.
+        Dim urls() As String = Split(My.Settings.S_RSSUrl, ",")
 
-        For n As Integer = 0 To Sd.Count - 1
-            If Not Sd(n) = "" Then
-                CB_RSSUrl.Items.Add(Sd(n))
+        For n As Integer = 0 To urls.Count - 1
+            If Not urls(n) = "" Then
+                CB_RSSUrl.Items.Add(urls(n))
             End If
         Next
 
-        CB_RSSUrl.Text = Sd(0)
+        CB_RSSUrl.Text = urls(0)
 
         NUD_RSSReload.Value = My.Settings.S_RSSReload
         RB_BalloonYes.Checked = My.Settings.S_BalloonShow
@@ -187,33 +187,33 @@ Public Class Setting
 
     Private Sub BT_Add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_Add.Click
 
-        Dim SC As ListItem
-        Dim SC1 As ListItem
-        Dim SC2 As ListItem
+        Dim currencyItem As ListItem
+        Dim commodityItem As ListItem
+        Dim indexItem As ListItem
 
         Select Case CB_Group.SelectedIndex
             Case 0
                 If LB_NoCurrencies.SelectedIndex = -1 Then
                     Exit Sub
                 End If
-                SC = LB_NoCurrencies.SelectedItem
+                currencyItem = LB_NoCurrencies.SelectedItem
                 ' The third column stores the group number, which is CB_Group's index plus one.
                 ' BT_Del and saving depend on this value.
-                LV_Yes.Items.Add(New ListViewItem(New String() {SC.ItemName, SC.ItemCode, 1}))
+                LV_Yes.Items.Add(New ListViewItem(New String() {currencyItem.ItemName, currencyItem.ItemCode, 1}))
                 LB_NoCurrencies.Items.RemoveAt(LB_NoCurrencies.SelectedIndex)
             Case 1
                 If LB_NoCommodities.SelectedIndex = -1 Then
                     Exit Sub
                 End If
-                SC1 = LB_NoCommodities.SelectedItem
-                LV_Yes.Items.Add(New ListViewItem(New String() {SC1.ItemName, SC1.ItemCode, 2}))
+                commodityItem = LB_NoCommodities.SelectedItem
+                LV_Yes.Items.Add(New ListViewItem(New String() {commodityItem.ItemName, commodityItem.ItemCode, 2}))
                 LB_NoCommodities.Items.RemoveAt(LB_NoCommodities.SelectedIndex)
             Case 2
                 If LB_NoIndices.SelectedIndex = -1 Then
                     Exit Sub
                 End If
-                SC2 = LB_NoIndices.SelectedItem
-                LV_Yes.Items.Add(New ListViewItem(New String() {SC2.ItemName, SC2.ItemCode, 3}))
+                indexItem = LB_NoIndices.SelectedItem
+                LV_Yes.Items.Add(New ListViewItem(New String() {indexItem.ItemName, indexItem.ItemCode, 3}))
                 LB_NoIndices.Items.RemoveAt(LB_NoIndices.SelectedIndex)
         End Select
 
@@ -228,23 +228,23 @@ Public Class Setting
         If LV_Yes.SelectedItems.Count = 0 Then
             Exit Sub
         End If
-        Dim XX As ListViewItem
+        Dim removed As ListViewItem
         ' The item is kept before it is removed so its fields can still be read afterwards.
-        XX = LV_Yes.SelectedItems(0)
+        removed = LV_Yes.SelectedItems(0)
         LV_Yes.SelectedItems(0).Remove()
         ' Switching the group shows the matching hidden list. The change handler also clears every
         ' selection.
-        CB_Group.SelectedIndex = XX.SubItems(2).Text - 1
-        Select Case XX.SubItems(2).Text
+        CB_Group.SelectedIndex = removed.SubItems(2).Text - 1
+        Select Case removed.SubItems(2).Text
             Case 1
-                LB_NoCurrencies.Items.Add(New ListItem(XX.SubItems(0).Text, XX.SubItems(1).Text))
-                LB_NoCurrencies.Text = XX.SubItems(1).Text
+                LB_NoCurrencies.Items.Add(New ListItem(removed.SubItems(0).Text, removed.SubItems(1).Text))
+                LB_NoCurrencies.Text = removed.SubItems(1).Text
             Case 2
-                LB_NoCommodities.Items.Add(New ListItem(XX.SubItems(0).Text, XX.SubItems(1).Text))
-                LB_NoCommodities.Text = XX.SubItems(1).Text
+                LB_NoCommodities.Items.Add(New ListItem(removed.SubItems(0).Text, removed.SubItems(1).Text))
+                LB_NoCommodities.Text = removed.SubItems(1).Text
             Case 3
-                LB_NoIndices.Items.Add(New ListItem(XX.SubItems(0).Text, XX.SubItems(1).Text))
-                LB_NoIndices.Text = XX.SubItems(1).Text
+                LB_NoIndices.Items.Add(New ListItem(removed.SubItems(0).Text, removed.SubItems(1).Text))
+                LB_NoIndices.Text = removed.SubItems(1).Text
         End Select
 
     End Sub
@@ -260,18 +260,18 @@ Public Class Setting
             Exit Sub
         End If
 
-        Dim I As Integer = LV_Yes.SelectedItems(0).Index - 1
-        Dim XX As ListViewItem = LV_Yes.SelectedItems(0)
+        Dim newIndex As Integer = LV_Yes.SelectedItems(0).Index - 1
+        Dim moved As ListViewItem = LV_Yes.SelectedItems(0)
 
 
         ' Remove and then Insert at the index one lower moves the same item object, so its
         ' subitems are kept.
-        LV_Yes.Items.Remove(XX)
-        LV_Yes.Items.Insert(I, XX)
+        LV_Yes.Items.Remove(moved)
+        LV_Yes.Items.Insert(newIndex, moved)
 
-        LV_Yes.Items(I).Selected = True
-        LV_Yes.Items(I).Focused = True
-        LV_Yes.Items(I).EnsureVisible()
+        LV_Yes.Items(newIndex).Selected = True
+        LV_Yes.Items(newIndex).Focused = True
+        LV_Yes.Items(newIndex).EnsureVisible()
         LV_Yes.Focus()
 
     End Sub
@@ -287,16 +287,16 @@ Public Class Setting
             Exit Sub
         End If
 
-        Dim I As Integer = LV_Yes.SelectedItems(0).Index + 1
-        Dim XX As ListViewItem = LV_Yes.SelectedItems(0)
+        Dim newIndex As Integer = LV_Yes.SelectedItems(0).Index + 1
+        Dim moved As ListViewItem = LV_Yes.SelectedItems(0)
 
 
-        LV_Yes.Items.Remove(XX)
-        LV_Yes.Items.Insert(I, XX)
+        LV_Yes.Items.Remove(moved)
+        LV_Yes.Items.Insert(newIndex, moved)
 
-        LV_Yes.Items(I).Selected = True
-        LV_Yes.Items(I).Focused = True
-        LV_Yes.Items(I).EnsureVisible()
+        LV_Yes.Items(newIndex).Selected = True
+        LV_Yes.Items(newIndex).Focused = True
+        LV_Yes.Items(newIndex).EnsureVisible()
         LV_Yes.Focus()
 
     End Sub
@@ -310,7 +310,7 @@ Public Class Setting
         End If
 
         Dim i As Integer
-        Dim RSS() As String = Split(My.Settings.S_RSSUrl, ",", )
+        Dim RSS() As String = Split(My.Settings.S_RSSUrl, ",")
         ' The feed is fetched only when the URL is non-empty and differs from the first saved URL.
         ' An unchanged URL is not checked again.
         If CB_RSSUrl.Text <> "" And RSS(0) <> CB_RSSUrl.Text Then
@@ -330,15 +330,15 @@ Public Class Setting
                 Dim result As String = sr.ReadToEnd()
                 sr.Close()
 
-                Dim S1 As String = ""
-                Dim S2 As String = ""
+                Dim feedTitle As String = ""
+                Dim item As String = ""
 
                 Dim Title As String = ""
                 Dim Link As String = ""
                 Dim Desc As String = ""
                 Dim Day As Date
 
-                S1 = Rate.RssGet(result, "title")
+                feedTitle = Rate.RssGet(result, "title")
                 If InStr(result, "items") Then
                     Rate.RssNext(result, "items")
                 End If
@@ -347,19 +347,19 @@ Public Class Setting
                 ' refused. That includes a date that will not convert to Date, and the "error"
                 ' string assigned when an item has no date field.
                 For i = 1 To 100
-                    S2 = Rate.RssNext(result, "item")
+                    item = Rate.RssNext(result, "item")
                     If i > 1 And result = "" Then
                         Exit For
                     End If
-                    Title = Rate.RssGet(S2, "title")
-                    Link = Rate.RssGet(S2, "link")
-                    Desc = Rate.RssGet(S2, "description")
-                    If S2.Contains("pubDate") Then
-                        Day = Rate.RssGet(S2, "pubDate")
-                    ElseIf S2.Contains("dc:date") Then
-                        Day = Rate.RssGet(S2, "dc:date")
-                    ElseIf S2.Contains("updated") Then
-                        Day = Rate.RssGet(S2, "updated")
+                    Title = Rate.RssGet(item, "title")
+                    Link = Rate.RssGet(item, "link")
+                    Desc = Rate.RssGet(item, "description")
+                    If item.Contains("pubDate") Then
+                        Day = Rate.RssGet(item, "pubDate")
+                    ElseIf item.Contains("dc:date") Then
+                        Day = Rate.RssGet(item, "dc:date")
+                    ElseIf item.Contains("updated") Then
+                        Day = Rate.RssGet(item, "updated")
                     Else
                         Day = "error"
                     End If
@@ -409,32 +409,32 @@ Public Class Setting
 
         ' This rebuilds the same line format that Main_Load reads. Shown items come first in
         ' display order, then the hidden items of groups 1, 2 and 3.
-        Dim a As String = ""
+        Dim pairList As String = ""
         For i = 0 To LV_Yes.Items.Count - 1
-            a &= vbCrLf & "1" & LV_Yes.Items(i).SubItems(2).Text & LV_Yes.Items(i).SubItems(1).Text & "," & LV_Yes.Items(i).Text
+            pairList &= vbCrLf & "1" & LV_Yes.Items(i).SubItems(2).Text & LV_Yes.Items(i).SubItems(1).Text & "," & LV_Yes.Items(i).Text
         Next
 
         For i = 0 To LB_NoCurrencies.Items.Count - 1
-            Dim XX As ListItem = LB_NoCurrencies.Items(i)
-            a &= vbCrLf & "01" & XX.ItemCode & "," & XX.ItemName
+            Dim hidden As ListItem = LB_NoCurrencies.Items(i)
+            pairList &= vbCrLf & "01" & hidden.ItemCode & "," & hidden.ItemName
         Next
         For i = 0 To LB_NoCommodities.Items.Count - 1
-            Dim XX As ListItem = LB_NoCommodities.Items(i)
-            a &= vbCrLf & "02" & XX.ItemCode & "," & XX.ItemName
+            Dim hidden As ListItem = LB_NoCommodities.Items(i)
+            pairList &= vbCrLf & "02" & hidden.ItemCode & "," & hidden.ItemName
         Next
         For i = 0 To LB_NoIndices.Items.Count - 1
-            Dim XX As ListItem = LB_NoIndices.Items(i)
-            a &= vbCrLf & "03" & XX.ItemCode & "," & XX.ItemName
+            Dim hidden As ListItem = LB_NoIndices.Items(i)
+            pairList &= vbCrLf & "03" & hidden.ItemCode & "," & hidden.ItemName
         Next
 
         ' Removes the line break added before the first entry.
-        While Mid(a, 1, 2) = vbCrLf
-            a = Trim(Mid(a, 3))
+        While Mid(pairList, 1, 2) = vbCrLf
+            pairList = Trim(Mid(pairList, 3))
         End While
 
         ' The main list is rebuilt only when the pair list changed. Each row starts as its name
         ' followed by six "-" placeholders until rates arrive.
-        If My.Settings.S_PairList <> a Then
+        If My.Settings.S_PairList <> pairList Then
 
             Rate.LV_Main.Items.Clear()
             For i = 0 To LV_Yes.Items.Count - 1
@@ -442,7 +442,7 @@ Public Class Setting
                 Rate.LV_Main.Items(i).SubItems.AddRange(New String() {"-", "-", "-", "-", "-", "-"})
             Next
 
-            My.Settings.S_PairList = a
+            My.Settings.S_PairList = pairList
 
         End If
 
@@ -453,14 +453,14 @@ Public Class Setting
         ' The current URL goes first, then the other history entries without it. For example,
         ' current "b" with items "a" and "b" gives "b,a". A newly typed URL is saved first even
         ' though it is not in Items.
-        Dim RSSU As String = CB_RSSUrl.Text
+        Dim history As String = CB_RSSUrl.Text
         For i = 0 To CB_RSSUrl.Items.Count - 1
             If Not CB_RSSUrl.Text = CB_RSSUrl.Items(i).ToString Then
-                RSSU &= "," & CB_RSSUrl.Items(i).ToString
+                history &= "," & CB_RSSUrl.Items(i).ToString
             End If
         Next
 
-        My.Settings.S_RSSUrl = RSSU
+        My.Settings.S_RSSUrl = history
         My.Settings.S_RSSReload = NUD_RSSReload.Value
 
         My.Settings.S_UpTextColor = TB_UpText.BackColor
@@ -533,7 +533,7 @@ Public Class Setting
 
                 ' The response may be Nothing when GetResponse threw, so it is closed only if it
                 ' was obtained.
-                If Not Nothing Is response Then
+                If Not response Is Nothing Then
                     response.Close()
                 End If
 
@@ -703,7 +703,7 @@ Public Class Setting
     Private Sub B_UpText_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_UpTextColor.Click
         TB_UpText.BackColor = ColorChange(TB_UpText.BackColor, TB_UpText.BackColor, My.Settings.S_UpTextColor)
     End Sub
-    Private Sub B_UpBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub B_UpBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_UpBack.Click
         TB_UpBack.BackColor = ColorChange(TB_UpBack.BackColor, TB_UpBack.BackColor, My.Settings.S_UpBackColor)
     End Sub
     Private Sub B_DownText_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_DownText.Click
@@ -729,28 +729,28 @@ Public Class Setting
     End Function
 
     ''' <summary>
-    ''' Rewrites S_PairList from the master list, with names in the language given by LU. For
+    ''' Rewrites S_PairList from the master list, with names in the language given by language. For
     ''' example, the fields "1,1,ABC,…,JaName,EnName" become "11ABC,EnName". The last two characters
     ''' removed are the trailing line break.
     ''' </summary>
-    Sub PairListFormat(ByVal LU As String)
-        Dim S_PairList() As String = Split(Main.TB_PairList.Text, vbNewLine)
-        Dim SiFi As String = ""
+    Sub PairListFormat(ByVal language As String)
+        Dim masterLines() As String = Split(Main.TB_PairList.Text, vbNewLine)
+        Dim pairList As String = ""
         Dim i As Integer
-        If LU = "ja" Then
-            For i = 0 To S_PairList.Count - 1
-                Dim Df() As String = Split(S_PairList(i), ",")
-                SiFi &= Df(0) & Df(1) & Df(2) & "," & Df(6) & vbNewLine
+        If language = "ja" Then
+            For i = 0 To masterLines.Count - 1
+                Dim fields() As String = Split(masterLines(i), ",")
+                pairList &= fields(0) & fields(1) & fields(2) & "," & fields(6) & vbNewLine
             Next
         Else
-            For i = 0 To S_PairList.Count - 1
-                Dim Df() As String = Split(S_PairList(i), ",")
-                SiFi &= Df(0) & Df(1) & Df(2) & "," & Df(7) & vbNewLine
+            For i = 0 To masterLines.Count - 1
+                Dim fields() As String = Split(masterLines(i), ",")
+                pairList &= fields(0) & fields(1) & fields(2) & "," & fields(7) & vbNewLine
             Next
         End If
 
-        SiFi = Mid(SiFi, 1, Len(SiFi) - 2)
-        My.Settings.S_PairList = SiFi
+        pairList = Mid(pairList, 1, Len(pairList) - 2)
+        My.Settings.S_PairList = pairList
     End Sub
 
 End Class
