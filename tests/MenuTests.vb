@@ -15,7 +15,7 @@ Public Class MenuTests
         Return [Get](Function() {main.TSMI_TopMostWindow.Checked, main.TSMI_AutoClose.Checked, main.TSMI_NormalWindow.Checked, main.TSMI_FeedYes.Checked, main.TSMI_FeedNo.Checked})
     End Function
 
-    ' Job 9: opening the menu checks the current window mode and feed notification; each item
+    ' Opening the menu checks the current window mode and feed notification; each item
     ' saves its choice and applies the window mode.
     <Fact>
     Public Sub MenuChecksTheCurrentChoicesAndItemsSaveThem()
@@ -40,7 +40,7 @@ Public Class MenuTests
         Run(Sub() rate.Visible = False)
     End Sub
 
-    ' Job 9: the automatic size fits the rate window to its columns and puts it in the corner.
+    ' The automatic size fits the rate window to its columns and puts it in the corner.
     <Fact>
     Public Sub AutoSizeFitsTheColumnsAndPutsTheWindowInTheCorner()
         Run(Sub()
@@ -54,7 +54,7 @@ Public Class MenuTests
         Run(Sub() rate.Visible = False)
     End Sub
 
-    ' Job 10: the same version is up to date; a newer one shows its notes in the UI language;
+    ' The same version is up to date; a newer one shows its notes in the UI language;
     ' without the server it says so and the program goes on.
     <Fact>
     Public Sub UpdateCheckSaysUpToDateOrShowsTheNotesOfANewerVersion()
@@ -76,7 +76,7 @@ Public Class MenuTests
         Run(Sub() notes.Close())
     End Sub
 
-    ' Job 11: the registration dialog sends the account to the licence server, which refuses it;
+    ' The registration dialog sends the account to the licence server, which refuses it;
     ' the dialog stays open and nothing is stored; without the server it says so; Cancel closes it.
     <Fact>
     Public Sub RegistrationIsRefusedAndStoresNothing()
@@ -98,7 +98,7 @@ Public Class MenuTests
         WaitFor(Function() dialog.IsDisposed)
     End Sub
 
-    ' Job 12: quitting closes the main form, which takes the tray icon away first.
+    ' Quitting closes the main form, which takes the tray icon away first.
     <Fact>
     Public Sub QuitClosesMainAndHidesTheTrayIcon()
         Dim iconShownAtClose As Boolean = True

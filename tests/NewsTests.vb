@@ -37,7 +37,7 @@ Public Class NewsTests
         Return ex
     End Function
 
-    ' Job 4: the feed and the PR feed fill the combo newest first, without the ad and without the
+    ' The feed and the PR feed fill the combo newest first, without the ad and without the
     ' PR item of the other language; an unchanged feed leaves the list and the selection alone.
     <Fact>
     Public Sub FeedsFillTheComboNewestFirstAndAnUnchangedFeedKeepsTheSelection()
@@ -55,7 +55,7 @@ Public Class NewsTests
         Assert.Equal(2, [Get](Function() rate.CB_RSS.SelectedIndex))
     End Sub
 
-    ' Job 4: a PR timer tick while the PR feed is still being fetched leaves that fetch alone.
+    ' A PR timer tick while the PR feed is still being fetched leaves that fetch alone.
     <Fact>
     Public Sub PrTickWhileThePrFeedIsFetchedWaitsForIt()
         Assert.Null(Record.Exception(Sub() Run(Sub()
@@ -65,7 +65,7 @@ Public Class NewsTests
         WaitFor(Function() Not main.BGW_PR.IsBusy)
     End Sub
 
-    ' Job 4: an English UI takes the English PR item and leaves the Japanese one out.
+    ' An English UI takes the English PR item and leaves the Japanese one out.
     <Fact>
     Public Sub EnglishUiTakesThePrItemOfItsLanguage()
         PastTheCheck("en")
@@ -74,7 +74,7 @@ Public Class NewsTests
         Assert.DoesNotContain(Entries(), Function(e) e.Contains("メンテナンス") OrElse e.Contains("口座開設"))
     End Sub
 
-    ' Job 5: choosing an entry shows it; its links go to Process.Start; the panel closes and
+    ' Choosing an entry shows it; its links go to Process.Start; the panel closes and
     ' Enter toggles it; a balloon click shows the newest entry.
     <Fact>
     Public Sub ChosenEntryShowsItsTextAndHandsItsLinksToProcessStart()
@@ -100,7 +100,7 @@ Public Class NewsTests
         Assert.Equal({"0", "為替ニュース", "True"}, [Get](Function() {rate.CB_RSS.SelectedIndex.ToString(), rate.L_FeedTitle.Text, rate.Visible.ToString()}))
     End Sub
 
-    ' Job 5: only http and https links reach Process.Start.
+    ' Only http and https links reach Process.Start.
     <Fact>
     Public Sub LinkThatIsNotHttpIsNotOpened()
         Run(Sub()

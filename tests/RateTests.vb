@@ -18,7 +18,7 @@ Public Class RateTests
         Return [Get](Function() rate.LV_Main.Items(i))
     End Function
 
-    ' Job 2: a tray click shows the rate window, the next hides it and keeps the column layout.
+    ' A tray click shows the rate window, the next hides it and keeps the column layout.
     <Fact>
     Public Sub TrayClickShowsRateAndTheNextHidesItKeepingColumns()
         Run(Sub() main.autoHideTick = 0)
@@ -35,7 +35,7 @@ Public Class RateTests
         Assert.Equal("6", Split(MySettings.Default.S_RateDisplayIndex, ",")(5))
     End Sub
 
-    ' Job 2: the close button and Esc hide the window; losing focus hides it in auto-hide mode,
+    ' The close button and Esc hide the window; losing focus hides it in auto-hide mode,
     ' and a tray click within 200 ms of that (the same click) does not reopen it.
     <Fact>
     Public Sub CloseEscapeAndDeactivationHideTheWindow()
@@ -55,7 +55,7 @@ Public Class RateTests
         Assert.False([Get](Function() rate.Visible))
     End Sub
 
-    ' Job 3: the quotes fill the shown rows; a rise and a fall colour them, a missing record
+    ' The quotes fill the shown rows; a rise and a fall colour them, a missing record
     ' greys its row.
     <Fact>
     Public Sub RatesFillRowsAndColourChanges()
@@ -73,7 +73,7 @@ Public Class RateTests
         Assert.Equal(Color.Gray, Row(2).ForeColor)
     End Sub
 
-    ' Job 3: without an answer from the server the status says so.
+    ' Without an answer from the server the status says so.
     <Fact>
     Public Sub UnreachableRateServerShowsNotConnected()
         WithoutServer(Sub()
@@ -83,7 +83,7 @@ Public Class RateTests
         Assert.Equal("Not Connected", [Get](Function() rate.TSSL_Status.Text))
     End Sub
 
-    ' Job 6: a double-click on a row loads its chart at the panel's size; a click closes it.
+    ' A double-click on a row loads its chart at the panel's size; a click closes it.
     <Fact>
     Public Sub DoubleClickShowsTheChartOfTheRowAndAClickClosesIt()
         Run(Sub()

@@ -20,7 +20,7 @@ Public Class SettingTests
         Run(Sub() setting.LV_Yes.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(1).Text = code).Selected = True)
     End Sub
 
-    ' Job 13: the first run builds S_PairList from the master list, named in the UI language.
+    ' The first run builds S_PairList from the master list, named in the UI language.
     <Fact>
     Public Sub FirstRunBuildsThePairListInTheUiLanguage()
         PastTheCheck("ja")
@@ -55,7 +55,7 @@ Public Class SettingTests
             .GetProperty("UserLocalFullPath", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing))
     End Function
 
-    ' Job 7: shown and hidden instruments by group, new master-list instruments in a group with no
+    ' Shown and hidden instruments by group, new master-list instruments in a group with no
     ' hidden ones; add, up, down and remove; OK saves the list and rebuilds the rate rows.
     <Fact>
     Public Sub InstrumentsMoveBetweenListsAndOkSavesThem()
@@ -84,7 +84,7 @@ Public Class SettingTests
         Assert.Equal({"EUR/USD", "USD/JPY", "GBP/JPY", "Gold"}, [Get](Function() MyProject.Forms.Rate.LV_Main.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray()))
     End Sub
 
-    ' Job 7: OK with no shown instrument refuses and saves nothing.
+    ' OK with no shown instrument refuses and saves nothing.
     <Fact>
     Public Sub OkWithoutShownInstrumentsSavesNothing()
         Dim before As String = MySettings.Default.S_PairList
@@ -100,7 +100,7 @@ Public Class SettingTests
         Run(Sub() setting.Close())
     End Sub
 
-    ' Job 8: the options show the settings, and OK saves them, the new feed first in the history
+    ' The options show the settings, and OK saves them, the new feed first in the history
     ' and the Run key; the next opening shows them; an emptied feed box turns the feeds off.
     <Fact>
     Public Sub OptionsShowAndOkSavesThem()
@@ -141,7 +141,7 @@ Public Class SettingTests
         End Using
     End Function
 
-    ' Job 8: a new address that does not read as a feed is refused, and Cancel saves nothing.
+    ' A new address that does not read as a feed is refused, and Cancel saves nothing.
     <Fact>
     Public Sub FeedThatDoesNotReadAndCancelSaveNothing()
         Open()

@@ -1,7 +1,7 @@
 Imports CheckFX.My
 
 Public Class StartTests
-    ' Job 1: a registered account goes to the licence server at start, which refuses it: the
+    ' A registered account goes to the licence server at start, which refuses it: the
     ' program says so and closes.
     <Fact>
     Public Sub RegisteredAccountIsRefusedAndTheProgramCloses()
