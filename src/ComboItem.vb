@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class ComboItem
     Private ItemTitle As String
-    Public ItemCode As String
+    Public ItemLink As String
     Public ItemBody As String
     Public ItemTime As Date
     Public MainTitle As String
@@ -13,7 +13,7 @@ Public Class ComboItem
     Public Sub New(ByVal itemTitle As String, ByVal itemLink As String, ByVal itemBody As String, _
                    ByVal itemTime As Date, ByVal mainTitle As String, ByVal mainURL As String)
         Me.ItemTitle = itemTitle
-        Me.ItemCode = itemLink
+        Me.ItemLink = itemLink
         Me.ItemBody = itemBody
         Me.ItemTime = itemTime
         Me.MainTitle = mainTitle

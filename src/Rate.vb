@@ -100,14 +100,14 @@ Public Class Rate
     Private Sub PB_BRZ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PB_BRZ.Click
         Dim item As ComboItem = CB_RSS.SelectedItem
         '返答がなかったら終了
-        If item.ItemCode = "" Then
+        If item.ItemLink = "" Then
             Exit Sub
         End If
         ' Only http and https links reach Process.Start, which opens them through the shell.
-        If Not (item.ItemCode.StartsWith("http://", StringComparison.OrdinalIgnoreCase) OrElse item.ItemCode.StartsWith("https://", StringComparison.OrdinalIgnoreCase)) Then
+        If Not (item.ItemLink.StartsWith("http://", StringComparison.OrdinalIgnoreCase) OrElse item.ItemLink.StartsWith("https://", StringComparison.OrdinalIgnoreCase)) Then
             Exit Sub
         End If
-        System.Diagnostics.Process.Start(item.ItemCode)
+        System.Diagnostics.Process.Start(item.ItemLink)
     End Sub
 
     Private Sub CB_RSS_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CB_RSS.KeyUp
