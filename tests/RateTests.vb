@@ -97,6 +97,19 @@ Public Class RateTests
         Assert.StartsWith("http://chart.fxrates.example/chart.php?pair=EURUSD&width=", [Get](Function() rate.PB_Chart.ImageLocation))
         Raise(rate.PB_Chart, "OnClick", EventArgs.Empty)
         Assert.False([Get](Function() rate.P_Chart.Visible OrElse main.T_Chart.Enabled))
+
+        ' A Settings OK that changes the shown pairs drops the chart's row, so it closes the chart.
+        Raise(rate.LV_Main, "OnDoubleClick", EventArgs.Empty)
+        Assert.True([Get](Function() main.T_Chart.Enabled))
+        Dim setting As CheckFX.Setting = [Get](Function() MyProject.Forms.Setting)
+        Run(Sub()
+                setting.Show()
+                setting.LB_NoCurrencies.SelectedIndex = 0
+                setting.BT_Add.PerformClick()
+                setting.BT_OK.PerformClick()
+            End Sub)
+        Assert.False([Get](Function() rate.P_Chart.Visible OrElse main.T_Chart.Enabled))
+        Assert.Equal(5, [Get](Function() rate.LV_Main.Items.Count))
     End Sub
 
     ' The number rules the rows rest on: five significant places, and a signed change.
