@@ -619,7 +619,7 @@ NextItem:
         TSSL_Chart.Visible = True
     End Sub
 
-    Private Sub PB_Chart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PB_Chart.Click
+    Friend Sub PB_Chart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PB_Chart.Click
         Main.T_Chart.Stop()
         P_Chart.Visible = False
         TSSL_FeedTime.Visible = False

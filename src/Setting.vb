@@ -437,11 +437,7 @@ Public Class Setting
         If My.Settings.S_PairList <> pairList Then
 
             ' The open chart rests on the selected row, so it closes with the old rows.
-            Main.T_Chart.Stop()
-            Rate.P_Chart.Visible = False
-            Rate.TSSL_FeedTime.Visible = False
-            Rate.TSSL_Status.Visible = True
-            Rate.TSSL_Chart.Visible = False
+            Rate.PB_Chart_Click(Nothing, Nothing)
             Rate.LV_Main.Items.Clear()
             For i = 0 To LV_Yes.Items.Count - 1
                 Rate.LV_Main.Items.Add(LV_Yes.Items(i).SubItems(0).Text)
